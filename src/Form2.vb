@@ -20,7 +20,7 @@ Public Class Form2
         Try
             ' Must match the path read in Form2_Load, or saved formats are not reloaded.
             Dim u As String = Application.StartupPath + "\server.ini" '文件路径
-            Call WriteINI("Server", "LB", Me.TextBox1.Text, u)
+            If WriteINI("Server", "LB", String.Join("|", Me.TextBox1.Text.Split(New Char() {vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)), u) = 0 Then Throw New Exception
             MsgBox("配置设置已经成功！！！！")
             Me.Close()
         Catch ex As Exception

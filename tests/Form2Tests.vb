@@ -37,4 +37,21 @@ Public Class Form2Tests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub SaveThatCannotWriteKeepsTheWindowOpen()
+        IO.Directory.CreateDirectory(IniFile)
+        Using form As New Form2, answer As New Timer With {.Interval = 300}
+            Try
+                ' Answers the message box that 保存 shows.
+                AddHandler answer.Tick, Sub() Application.OpenForms(Application.OpenForms.Count - 1).Close()
+                form.Show()
+                answer.Start()
+                CType(form.Controls("Button1"), Button).PerformClick()
+                Assert.False(form.IsDisposed)
+            Finally
+                IO.Directory.Delete(IniFile)
+            End Try
+        End Using
+    End Sub
 End Class
