@@ -19,8 +19,8 @@ Public Class Form2
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
             ' Must match the path read in Form2_Load, or saved formats are not reloaded.
-            Dim u As String = Application.StartupPath + "\server.ini" '文件路径
-            If WriteINI("Server", "LB", String.Join("|", Me.TextBox1.Text.Split(New Char() {vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)), u) = 0 Then Throw New Exception
+            Dim iniPath As String = Application.StartupPath + "\server.ini" '文件路径
+            If WriteINI("Server", "LB", String.Join("|", Me.TextBox1.Text.Split(New Char() {vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)), iniPath) = 0 Then Throw New Exception
             MsgBox("配置设置已经成功！！！！")
             Me.Close()
         Catch ex As Exception
@@ -29,8 +29,8 @@ Public Class Form2
     End Sub
 
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim u As String = Application.StartupPath + "\server.ini" '文件路径
+        Dim iniPath As String = Application.StartupPath + "\server.ini" '文件路径
         '读取Server标记中LB的值，如果没有就返回""
-        Me.TextBox1.Text = GetINI("Server", "LB", "", u)
+        Me.TextBox1.Text = GetINI("Server", "LB", "", iniPath)
     End Sub
 End Class
