@@ -2,18 +2,18 @@ Public Class Form2
 
     Private Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturned As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
     Private Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
-    Public Function GetINI(ByVal Section As String, ByVal AppName As String, ByVal lpDefault As String, ByVal FileName As String) As String
+    Public Function GetINI(ByVal Section As String, ByVal KeyName As String, ByVal lpDefault As String, ByVal FileName As String) As String
         Dim strBuffer As String = ""
         ' Pads the buffer to 256 spaces for the API to write into, so values over 255 characters
         ' are cut.
         strBuffer = LSet(strBuffer, 256)
-        GetPrivateProfileString(Section, AppName, lpDefault, strBuffer, Len(strBuffer), FileName)
+        GetPrivateProfileString(Section, KeyName, lpDefault, strBuffer, Len(strBuffer), FileName)
         ' The API writes a null-terminated string into the buffer, so only the text before the
         ' first null is the value.
         GetINI = Strings.Left(strBuffer, InStr(strBuffer, vbNullChar) - 1)
     End Function
-    Public Function WriteINI(ByVal Section As String, ByVal AppName As String, ByVal lpDefault As String, ByVal FileName As String) As Long
-        WriteINI = WritePrivateProfileString(Section, AppName, lpDefault, FileName)
+    Public Function WriteINI(ByVal Section As String, ByVal KeyName As String, ByVal lpString As String, ByVal FileName As String) As Long
+        WriteINI = WritePrivateProfileString(Section, KeyName, lpString, FileName)
     End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
